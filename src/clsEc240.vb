@@ -610,6 +610,7 @@ Hopp:
             .fiEff = Parametrar.FIeff.num
             .wkmaxtop = Parametrar.wkmaxOk.num
             .wkmaxbottom = Parametrar.wkmaxUk.num
+            .Zeta = Parametrar.ZetaUk.num
         End With
 
 
@@ -641,9 +642,9 @@ Hopp:
                 Case 0
                     calc = True
                 Case 1
-                    MsgBox("Sulan är för tunn öka tjockleken", vbInformation)
-                Case 2
                     MsgBox("Plattan lyfter öka dimensionerna", vbInformation)
+                Case 2
+                    MsgBox("Sulan är för tunn öka tjockleken", vbInformation)
             End Select
         Else
             MsgBox("Det saknas snittkrafter", vbInformation)
