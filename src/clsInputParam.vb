@@ -26,9 +26,9 @@ Public Class clsInputParam
     ''' The stored text, "" where none is stored.
     ''' </summary>
     Public Function GetIndataParamText(ByVal key As enumInPar, ByVal i As Integer, ByVal j As Integer) As String
-        Dim value As String = ""
-        m_Values.TryGetValue(Nyckel(key, i, j), value)
-        Return value
+        Dim value As String = Nothing
+        If m_Values.TryGetValue(Nyckel(key, i, j), value) Then Return value
+        Return ""
     End Function
 
     Public Function GetIndataParamSingle(ByVal key As enumInPar, ByVal i As Integer, ByVal j As Integer) As Single
