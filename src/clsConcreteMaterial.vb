@@ -74,7 +74,7 @@ Public Class clsConcreteMaterial
             .AddRows(1)
             .AddWrite(New String() {"A", "T19", "A", "T27", "A", "F5.1", "A", "F5.1", "A", "F5.2", "A"},
                       "Betong", Betong.Klass.text, "fck", Betong.fck, " MPa  fcd", Betong.fcd, " MPa  fctd", Betong.fctd, " MPa")
-            .AddWrite(New String() {"A", "T19", "A", "T27", "A", "F6.1", "A"}, "Armering", ArmeringUk.Lista.text, "fyd", AsBottom.fyd, " MPa")
+            .AddWrite(New String() {"A", "T19", "A", "T27", "A", "F6.1", "A"}, "Armering", ArmeringUk.Lista.text, "fyd", If(AsBottom, AsTop).fyd, " MPa")
             For Each Rebar As clsRebar In New clsRebar() {AsTop, AsBottom}
                 If Rebar IsNot Nothing Then
                     .AddWrite(New String() {"A", "T19", "A", "I3", "A", "I4", "A"}, "Stänger", "ø", Rebar.fi * 1000, " mm  täckskikt", Rebar.cm.side * 1000, " mm")
