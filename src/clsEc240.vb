@@ -273,6 +273,8 @@ Hopp:
             End If
 
             qsMax = 0
+            ' Only an ultimate load case can ask for another pass; with none, one pass ends it.
+            bbreakLoop = False
 
             ArmNumber(0) = 0
             ArmNumber(1) = 0

@@ -83,6 +83,14 @@ Public Class EngineTests
         End With
     End Sub
 
+    <Test, Timeout(20000)>
+    Public Sub Calc_WithServiceabilityLoadsOnlyEndsAfterOnePass()
+        Starta()
+        synolorApp.Construction.Krafter.Antal = 1
+        Assert.IsTrue(synolorApp.Construction.calc())
+        CollectionAssert.Contains(Rapport(), " 0.40    1.10    0.80    2.00    2.00    0.30    0.30", "the slab is not thickened")
+    End Sub
+
     <Test>
     Public Sub ULS_CalcAsSlab_BarsMinimumAndTheBalancedDepth()
         Dim uls As New clsSectionConcreteULS With {.Concrete = New clsConcrete}
