@@ -280,9 +280,11 @@ Public Class clsGridViewEdit
     End Sub
 
     ''' <summary>
-    ''' True from the first row whose cells are all empty.
+    ''' Moves the current row to row, and tells whether the rows end there: True from the first row
+    ''' whose cells are all empty.
     ''' </summary>
     Public Function eof(ByVal row As Integer) As Boolean
+        m_Row = row
         If row >= RowCount Then Return True
         For Each c As DataGridViewCell In Rows(row).Cells
             If c.Value IsNot Nothing AndAlso CStr(c.Value) <> "" Then Return False
