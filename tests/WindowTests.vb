@@ -1,0 +1,227 @@
+Imports System.Drawing.Printing
+
+''' <summary>
+''' The main window and the dialogs as a user drives them: the start, the guide, the two input
+''' dialogs, input files and recent files, printing and About.
+''' </summary>
+<TestFixture>
+Public Class WindowTests
+
+    ''' <summary>
+    ''' The program started and its main window shown.
+    ''' </summary>
+    Private Function Fonster() As frmMain
+        Starta()
+        Dim frm As New frmMain
+        frm.Show()
+        Return frm
+    End Function
+
+    Private Sub Klicka(ByVal kontroll As Control)
+        kontroll.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kontroll, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Test>
+    Public Sub Main_StartsWithTheDrawingAndTheReportOfTheStartUpInput()
+        Dim visad As frmMain = Nothing
+        Dim antal As Integer
+        Dim rapport() As String = Nothing
+        Styr(Sub() basSynolorApp.main(), Function(f As Form)
+                                             If Not TypeOf f Is frmMain Then Return False
+                                             visad = f
+                                             antal = visad.drawObjects.Count
+                                             rapport = visad.txtRapport.Lines
+                                             f.Close()
+                                             Return True
+                                         End Function)
+        Assert.AreSame(visad, synolorApp.frm)
+        Assert.AreSame(visad, basSynolorApp.frm)
+        Assert.AreEqual(2, synolorApp.Construction.Krafter.Antal)
+        Assert.AreEqual(6, antal)
+        Assert.AreEqual("Grundplatta under pelare variant platta......................", rapport(0))
+        CollectionAssert.Contains(rapport, "x-led        332     1036      194       572       442")
+    End Sub
+
+    <Test>
+    Public Sub Guide_NextBackAndBreak()
+        Dim frm As frmMain = Fonster()
+        Dim steg As New List(Of String)
+        Styr(Sub() frm.mnuGuide.PerformClick(),
+             Function(f As Form)
+                 If TypeOf f Is frmMain Then Return False
+                 Dim ok As Button = f.Controls("OKButton"), bak As Button = f.Controls("btnBacka")
+                 steg.Add(f.Name & " " & ok.Text & IIf(bak.Visible, " <", ""))
+                 Select Case steg.Count
+                     Case 1, 3 : ok.PerformClick()
+                     Case 2 : bak.PerformClick()
+                     Case Else : f.Close()
+                 End Select
+                 Return True
+             End Function)
+        CollectionAssert.AreEqual(New String() {"dlgGrundplatta Nästa > <", "dlgSnittkrafter Nästa > <", "dlgGrundplatta Nästa > <", "dlgSnittkrafter Nästa > <"}, steg)
+        Assert.IsFalse(clsfrm.Guiden)
+        Assert.AreEqual(2, synolorApp.InputParam.GetIndataParamInteger(enumInPar.eLast_Kraft_Antal, 0, 0), "the input is stored after the guide")
+
+        steg.Clear()
+        Styr(Sub() frm.mnuGrundplatta.PerformClick(),
+             Function(f As Form)
+                 If TypeOf f Is frmMain Then Return False
+                 Dim ok As Button = f.Controls("OKButton"), bak As Button = f.Controls("btnBacka")
+                 steg.Add(f.Name & " " & ok.Text & IIf(bak.Visible, " <", ""))
+                 ok.PerformClick()
+                 Return True
+             End Function)
+        CollectionAssert.AreEqual(New String() {"dlgGrundplatta Stäng"}, steg)
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub Snittkrafter_GridRowsBecomeTheLoads()
+        Dim frm As frmMain = Fonster()
+        Dim eof As New List(Of Boolean)
+        Dim texter As List(Of String) = Nothing
+        Dim iEdit As Boolean
+        Styr(Sub() frm.mnuSnittkrafter.PerformClick(),
+             Function(f As Form)
+                 If Not TypeOf f Is dlgSnittkrafter Then Return False
+                 Dim dlg As dlgSnittkrafter = f
+                 With dlg.GridEdit
+                     .CurrentRow = 2
+                     .CurrentCol = 0 : .Txt = "Brottsgräns."
+                     .CurrentCol = 1 : .Num = 500
+                     .CurrentCol = 2 : .Num = 10
+                     .CurrentCol = 3 : .Num = 20
+                     eof.Add(.eof(2))
+                     eof.Add(.eof(3))
+                     .CurrentCell = .Rows(3).Cells(1)
+                     .BeginEdit(False)
+                     .EditingControl.Text = "99999"
+                     texter = Meddelanden(Sub() .EndEdit())
+                     iEdit = .IsCurrentCellInEditMode
+                     .CancelEdit()
+                     .EndEdit()
+                 End With
+                 dlg.OKButton.PerformClick()
+                 Return True
+             End Function)
+        CollectionAssert.AreEqual(New Boolean() {False, True}, eof)
+        Assert.AreEqual(New String() {"Ange ett tal mellan -9999.9 och 9999.9"}, texter)
+        Assert.IsTrue(iEdit, "the refused cell stays in edit")
+        With synolorApp.Construction.Krafter
+            Assert.AreEqual(3, .Antal)
+            .Load(2)
+            Assert.AreEqual(New Single() {500, 10, 20, 1}, New Single() {.Spzd.num, .Spyd.num, .Smyd.num, .LastkombStadie.Index})
+            .Load(0)
+            Assert.AreEqual(1050.0!, .Spzd.num)
+        End With
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub Grundplatta_TogglesHideTheYBoxesAndAValueOutOfRangeIsRefused()
+        Dim frm As frmMain = Fonster()
+        Dim synliga As New List(Of String)
+        Dim texter As List(Of String) = Nothing
+        Dim giltig As Boolean
+        Styr(Sub() frm.mnuGrundplatta.PerformClick(),
+             Function(f As Form)
+                 If Not TypeOf f Is dlgGrundplatta Then Return False
+                 Dim dlg As dlgGrundplatta = f
+                 Dim synligt = Sub() synliga.Add(String.Join(" ", dlg.edtBy.Visible, dlg.edtLy.Visible, dlg.edtLxLyKvot.Visible))
+                 synligt()
+                 Klicka(dlg.chkLangStrackt)
+                 synligt()
+                 Klicka(dlg.chkLangStrackt)
+                 Klicka(dlg.chkAnalys)
+                 synligt()
+                 Klicka(dlg.chkAnalys)
+                 dlg.edtLx.Text = "500"
+                 texter = Meddelanden(Sub() giltig = dlg.ValidateChildren())
+                 dlg.edtLx.Text = "2,5"
+                 dlg.ValidateChildren()
+                 dlg.OKButton.PerformClick()
+                 Return True
+             End Function)
+        CollectionAssert.AreEqual(New String() {"True True True", "False False False", "True True False"}, synliga)
+        Assert.AreEqual(New String() {"Ange ett tal mellan 0.1 och 99.99"}, texter)
+        Assert.IsFalse(giltig)
+        Assert.IsFalse(synolorApp.Construction.Plint.LangStrackt.Value)
+        Assert.AreEqual(2.5!, synolorApp.Construction.Plint.Lx.num)
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub RecentFiles_MostRecentFirstAtMostFourKeptAcrossRuns()
+        Dim senaste As New clsRecentFiles
+        For Each fil As String In New String() {"a", "b", "c", "d", "e", "b"}
+            senaste.Add(fil)
+        Next
+        CollectionAssert.AreEqual(New String() {"b", "e", "d", "c"}, senaste.Files)
+        CollectionAssert.AreEqual(New String() {"b", "e", "d", "c"}, New clsRecentFiles().Files)
+    End Sub
+
+    <Test>
+    Public Sub InputFile_SavedAndOpenedAgainGivesTheSameReport()
+        Dim frm As frmMain = Fonster()
+        Dim fil As String = Path.Combine(Path.GetTempPath(), "synolor-test.ec240")
+        synolorApp.Construction.Plint.Hplatta.num = 0.5
+        frm.mnuBerakna.PerformClick()
+        Dim rapport() As String = frm.txtRapport.Lines
+        frm.Spara(fil)
+        synolorApp.Construction.Plint.Hplatta.num = 0.6
+        synolorApp.Construction.Krafter.Antal = 1
+        frm.mnuBerakna.PerformClick()
+        CollectionAssert.AreNotEqual(rapport, frm.txtRapport.Lines)
+        frm.Oppna(fil)
+        CollectionAssert.AreEqual(rapport, frm.txtRapport.Lines)
+        Assert.AreEqual(fil, synolorApp.RecentFiles.Files(0))
+        CollectionAssert.Contains(frm.mnuArkiv.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text).ToList(), "&1 " & fil)
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub Print_PageOneHasTheDrawingAndTheReportUnderIt()
+        Dim frm As frmMain = Fonster()
+        frm.PrintDocument1_BeginPrint(Nothing, Nothing)
+        Dim sidor As Integer = 0
+        Dim grat, svart As Integer
+        Dim e As PrintPageEventArgs
+        Do
+            Using bild As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(bild)
+                g.Clear(Color.White)
+                e = New PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), New PageSettings())
+                frm.PrintDocument1_PrintPage(Nothing, e)
+                sidor += 1
+                If sidor = 1 Then
+                    ' The drawing fills the upper 40 % of the margins (grey concrete), the text lies below.
+                    For y As Integer = 100 To 999 Step 2
+                        For x As Integer = 100 To 749 Step 2
+                            Dim p As Color = bild.GetPixel(x, y)
+                            If y < 460 And p.R = 128 And p.G = 128 And p.B = 128 Then
+                                grat += 1
+                            ElseIf y > 460 And p.R < 100 Then
+                                svart += 1
+                            End If
+                        Next
+                    Next
+                End If
+            End Using
+        Loop While e.HasMorePages
+        Assert.Greater(grat, 1000)
+        Assert.Greater(svart, 500)
+        Assert.AreEqual(2, sidor, "the rest of the report on page 2")
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub About_ShowsTheRowsWithEachHeadingOnALineOfItsOwn()
+        Dim frm As frmMain = Fonster()
+        Dim texter = Meddelanden(Sub() frm.mnuOm.PerformClick())
+        Dim rader() As String = texter(0).Split(New String() {Environment.NewLine}, StringSplitOptions.None)
+        StringAssert.StartsWith("Program för dimensionering av grundplattor", rader(0))
+        CollectionAssert.AreEqual(New String() {"", "Teknisk beskrivning", "", "Grundtryck", "Vid grundläggning med plattor i geoteknisk kategori 1 kan en förenklad verifiering baserad på grundtrycksvärde enligt BKR, avsnitt 4:312 användas.", ""},
+                                  rader.Skip(1).Take(6).ToArray())
+        Assert.AreEqual(12, rader.Count(Function(r) r <> ""))
+        frm.Close()
+    End Sub
+End Class
