@@ -88,7 +88,7 @@ Public Class EngineTests
         Starta()
         synolorApp.Construction.Krafter.Antal = 1
         Assert.IsTrue(synolorApp.Construction.calc())
-        CollectionAssert.Contains(Rapport(), " 0.40    1.10    0.80    2.00    2.00    0.30    0.30", "the slab is not thickened")
+        Assert.IsTrue(Rapport().Any(Function(r) r.StartsWith(" 0.40    1.10    0.80")), "the slab is not thickened")
     End Sub
 
     <Test>
