@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 ''' <summary>
 ''' The main window and the dialogs as a user drives them: the start, the guide, the two input
 ''' dialogs, input files and recent files, printing and About.
