@@ -28,6 +28,14 @@ Public Class clsConcreteULSPunching
         Return c1 ^ 2 / 2 + c1 * c2 + 2 * c2 * a + 4 * a ^ 2 + Math.PI * a * c1
     End Function
 
+    ''' <summary>
+    ''' vRd,c at the distance a from the column face (6.50), without punching reinforcement.
+    ''' </summary>
+    Private Function vRdc(ByVal rhol As Double, ByVal k As Double, ByVal d As Double, ByVal a As Double) As Double
+        Dim fck As Double = Concrete.fck
+        Return Math.Max(CRdc * k * (100 * rhol * fck) ^ (1 / 3), 0.035 * k ^ 1.5 * Math.Sqrt(fck)) * 2 * d / a
+    End Function
+
     Private Function Beta(ByVal MEdx As Double, ByVal MEdy As Double, ByVal bx As Double, ByVal by As Double, ByVal a As Double,
                           ByVal u As Double, ByVal VEdred As Double) As Double
         Return 1 + (kBeta(bx, by) * Math.Abs(MEdx) / W(bx, by, a) + kBeta(by, bx) * Math.Abs(MEdy) / W(by, bx, a)) * u / VEdred
@@ -51,7 +59,6 @@ Public Class clsConcreteULSPunching
         Dim fck As Double = Concrete.fck
         Dim rhol As Double = Math.Min(Math.Sqrt(raax * raay), 0.02)
         k = Math.Min(1 + Math.Sqrt(200 / (d * 1000)), 2)
-        Dim vmin As Double = 0.035 * k ^ 1.5 * Math.Sqrt(fck)
         MEd = Math.Abs(MEdx) + Math.Abs(MEdy)
 
         ' The governing perimeter: a, its vEd and beta.
@@ -66,9 +73,9 @@ Public Class clsConcreteULSPunching
             If VEdred > 0 Then
                 Dim b As Double = Beta(MEdx, MEdy, bx, by, a, u, VEdred)
                 Dim v As Double = b * VEdred / (u * d)
-                Dim vRdc As Double = Math.Max(CRdc * k * (100 * rhol * fck) ^ (1 / 3), vmin) * 2 * d / a
-                If v / vRdc > kvotMax Then
-                    kvotMax = v / vRdc
+                Dim kvot As Double = v / vRdc(rhol, k, d, a)
+                If kvot > kvotMax Then
+                    kvotMax = kvot
                     aDim = a
                     vEdDim = v
                     betaDim = b
@@ -77,13 +84,13 @@ Public Class clsConcreteULSPunching
         Next
         vEd = vEdDim
 
-        If vEd > Math.Max(CRdc * k * (100 * rhol * fck) ^ (1 / 3), vmin) * 2 * d / aDim Then
+        If vEd > vRdc(rhol, k, d, aDim) Then
             Dim rhoKrav As Double = (vEd * aDim / (2 * d) / (CRdc * k)) ^ 3 / (100 * fck)
             raax = Math.Min(Math.Max(raax, rhoKrav), 0.02)
             raay = Math.Min(Math.Max(raay, rhoKrav), 0.02)
             rhol = Math.Min(Math.Sqrt(raax * raay), 0.02)
         End If
-        fvRdc = Math.Max(CRdc * k * (100 * rhol * fck) ^ (1 / 3), vmin) * 2 * d / aDim
+        fvRdc = vRdc(rhol, k, d, aDim)
         VRd = fvRdc
         uout = betaDim * fVEd / (fvRdc * d)
 
