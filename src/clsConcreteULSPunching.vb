@@ -32,8 +32,7 @@ Public Class clsConcreteULSPunching
     ''' vRd,c at the distance a from the column face (6.50), without punching reinforcement.
     ''' </summary>
     Private Function vRdc(ByVal rhol As Double, ByVal k As Double, ByVal d As Double, ByVal a As Double) As Double
-        Dim fck As Double = Concrete.fck
-        Return Math.Max(CRdc * k * (100 * rhol * fck) ^ (1 / 3), 0.035 * k ^ 1.5 * Math.Sqrt(fck)) * 2 * d / a
+        Return clsSectionConcreteULS.vRdc(Concrete, k, rhol) * 2 * d / a
     End Function
 
     Private Function Beta(ByVal MEdx As Double, ByVal MEdy As Double, ByVal bx As Double, ByVal by As Double, ByVal a As Double,

@@ -20,6 +20,13 @@ Public Class clsSectionConcreteULS
     End Function
 
     ''' <summary>
+    ''' Shear stress carried without shear reinforcement (6.2a, 6.2b, without sigma,cp), MPa.
+    ''' </summary>
+    Public Shared Function vRdc(ByVal Concrete As clsConcrete, ByVal k As Double, ByVal rhol As Double) As Double
+        Return Math.Max(0.18 / 1.5 * k * (100 * rhol * Concrete.fck) ^ (1 / 3), 0.035 * k ^ 1.5 * Math.Sqrt(Concrete.fck))
+    End Function
+
+    ''' <summary>
     ''' Tension bars for MEd over the width b with the rectangular stress block (lambda 0.8, eta 1),
     ''' stored in Rebar.Area. False when the compression zone is deeper than the balanced depth, which
     ''' would need compression bars.
@@ -42,9 +49,8 @@ Public Class clsSectionConcreteULS
         Dim fck As Single = Concrete.fck
         Dim k As Double = Math.Min(1 + Math.Sqrt(200 / (d * 1000)), 2)
         Dim rhol As Double = Math.Min(AsBottom.Area / (bw * d), 0.02)
-        Dim vmin As Double = 0.035 * k ^ 1.5 * Math.Sqrt(fck)
         Dim sigmacp As Double = Math.Min(-NEd / (bw * h), 0.2 * Concrete.fcd)
-        ShearData.Vrdc = (Math.Max(0.18 / 1.5 * k * (100 * rhol * fck) ^ (1 / 3), vmin) + 0.15 * sigmacp) * bw * d
+        ShearData.Vrdc = (vRdc(Concrete, k, rhol) + 0.15 * sigmacp) * bw * d
 
         Dim cotTheta As Double = 1 / Math.Tan(theta * Math.PI / 180)
         Dim cotAlpha As Double = 1 / Math.Tan(alpha * Math.PI / 180)
