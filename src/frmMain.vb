@@ -161,11 +161,13 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' A dialog's Shown runs only at its first showing, so its status is reset here.
+    ''' A dialog's Shown runs only at its first showing, so its status is reset here. The dialogs
+    ''' end by Hide, after which Mono leaves their owner disabled, so the window is enabled again.
     ''' </summary>
     Private Function VisaDialog(ByVal dlg As Object) As enumDialogStatus
         dlg.Status = enumDialogStatus.eBreak
         dlg.ShowDialog(Me)
+        Enabled = True
         Return dlg.Status
     End Function
 

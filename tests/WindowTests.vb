@@ -58,6 +58,7 @@ Public Class WindowTests
              End Function)
         CollectionAssert.AreEqual(New String() {"dlgGrundplatta Nästa > <", "dlgSnittkrafter Nästa > <", "dlgGrundplatta Nästa > <", "dlgSnittkrafter Nästa > <"}, steg)
         Assert.IsFalse(clsfrm.Guiden)
+        Assert.IsTrue(frm.Enabled, "the main window answers again after the guide")
         Assert.AreEqual(2, synolorApp.InputParam.GetIndataParamInteger(enumInPar.eLast_Kraft_Antal, 0, 0), "the input is stored after the guide")
 
         steg.Clear()
@@ -70,6 +71,7 @@ Public Class WindowTests
                  Return True
              End Function)
         CollectionAssert.AreEqual(New String() {"dlgGrundplatta Stäng"}, steg)
+        Assert.IsTrue(frm.Enabled, "the main window answers again after Grundplatta")
         frm.Close()
     End Sub
 
@@ -102,6 +104,7 @@ Public Class WindowTests
                  dlg.OKButton.PerformClick()
                  Return True
              End Function)
+        Assert.IsTrue(frm.Enabled, "the main window answers again after Snittkrafter")
         CollectionAssert.AreEqual(New Boolean() {False, True}, eof)
         Assert.AreEqual(New String() {"Ange ett tal mellan -9999.9 och 9999.9"}, texter)
         Assert.IsTrue(iEdit, "the refused cell stays in edit")
