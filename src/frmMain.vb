@@ -104,16 +104,21 @@ Public Class frmMain
     ''' </summary>
     Friend Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         m_Sida += 1
-        Dim y As Single = e.MarginBounds.Top
+        ' Mono places text in points whatever PageUnit says, so the page is drawn in points;
+        ' MarginBounds is in hundredths of an inch.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim marg As RectangleF = e.MarginBounds
+        marg = New RectangleF(marg.X * 0.72!, marg.Y * 0.72!, marg.Width * 0.72!, marg.Height * 0.72!)
+        Dim y As Single = marg.Top
         If m_Sida = 1 Then
             Dim ritning As New List(Of clsDrawObject)
-            Dim hojd As Integer = e.MarginBounds.Height * 0.4
+            Dim hojd As Integer = marg.Height * 0.4
             With synolorApp.Construction.Graphics
                 .Diagram = enumGraphics.ePrinter
                 .pageNumber = m_Sida
-                .Create(e.MarginBounds.Width, hojd, ritning)
+                .Create(marg.Width, hojd, ritning)
             End With
-            e.Graphics.TranslateTransform(e.MarginBounds.Left, e.MarginBounds.Top)
+            e.Graphics.TranslateTransform(marg.Left, marg.Top)
             For Each draw As clsDrawObject In ritning
                 draw.Draw(e.Graphics)
             Next
@@ -122,8 +127,8 @@ Public Class frmMain
         End If
         Using font As New Font("Courier New", 9)
             Dim radhojd As Single = font.GetHeight(e.Graphics)
-            Do While m_Rad < synolorApp.Doc.Lines.Count AndAlso y + radhojd <= e.MarginBounds.Bottom
-                e.Graphics.DrawString(synolorApp.Doc.Lines(m_Rad), font, Brushes.Black, e.MarginBounds.Left, y)
+            Do While m_Rad < synolorApp.Doc.Lines.Count AndAlso y + radhojd <= marg.Bottom
+                e.Graphics.DrawString(synolorApp.Doc.Lines(m_Rad), font, Brushes.Black, marg.Left, y)
                 y += radhojd
                 m_Rad += 1
             Loop

@@ -180,37 +180,37 @@ Public Class WindowTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' The text rows of a printed PDF page, as pdftotext reads them: ligatures undone, blanks
+    ''' collapsed and empty rows left out, so that they compare with the report's rows.
+    ''' </summary>
+    Private Function Rader(ByVal utskrift As String) As List(Of String)
+        Return utskrift.Replace(ChrW(&HFB00), "ff").Replace(ChrW(&HFB01), "fi").Replace(ChrW(&HFB02), "fl").Split(New String() {vbLf}, StringSplitOptions.None) _
+            .Select(Function(r) Text.RegularExpressions.Regex.Replace(r, "\s+", " ").Trim()).Where(Function(r) r <> "").ToList()
+    End Function
+
     <Test>
-    Public Sub Print_PageOneHasTheDrawingAndTheReportUnderIt()
+    Public Sub Print_EveryReportRowOnceInOrderWithTheDrawingAbovePageOne()
         Dim frm As frmMain = Fonster()
-        frm.PrintDocument1_BeginPrint(Nothing, Nothing)
-        Dim sidor As Integer = 0
-        Dim grat, svart As Integer
-        Dim e As PrintPageEventArgs
-        Do
-            Using bild As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(bild)
-                g.Clear(Color.White)
-                e = New PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), New PageSettings())
-                frm.PrintDocument1_PrintPage(Nothing, e)
-                sidor += 1
-                If sidor = 1 Then
-                    ' The drawing fills the upper 40 % of the margins (grey concrete), the text lies below.
-                    For y As Integer = 100 To 999 Step 2
-                        For x As Integer = 100 To 749 Step 2
-                            Dim p As Color = bild.GetPixel(x, y)
-                            If y < 460 And p.R = 128 And p.G = 128 And p.B = 128 Then
-                                grat += 1
-                            ElseIf y > 460 And p.R < 100 Then
-                                svart += 1
-                            End If
-                        Next
-                    Next
-                End If
-            End Using
-        Loop While e.HasMorePages
-        Assert.Greater(grat, 1000)
-        Assert.Greater(svart, 500)
-        Assert.AreEqual(2, sidor, "the rest of the report on page 2")
+        Dim mapp As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(mapp)
+        Dim fore As New HashSet(Of String)(Directory.GetFiles(mapp, "*.pdf"))
+        frm.mnuSkrivUt.PerformClick()
+        Dim pdf As String = Nothing
+        Dim klar As Date = Now.AddSeconds(60)
+        Do While pdf Is Nothing OrElse Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("lpstat", "-o") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd() <> ""
+            Assert.Less(Now, klar, "the print reaches the cups-pdf printer")
+            Threading.Thread.Sleep(250)
+            pdf = Directory.GetFiles(mapp, "*.pdf").FirstOrDefault(Function(f) Not fore.Contains(f))
+        Loop
+        Dim info As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        Dim sidor() As String = Diagnostics.Process.Start(info).StandardOutput.ReadToEnd().Split(ControlChars.FormFeed)
+        Dim rapport As List(Of String) = Rader(String.Join(vbLf, synolorApp.Doc.Lines))
+        Dim sida1 As List(Of String) = Rader(sidor(0))
+        Dim forsta As Integer = sida1.IndexOf(rapport(0))
+        Assert.That(sida1.Take(forsta).ToList(), Has.Member("2000").And.Member("300"), "the drawing's measures above the report on page 1")
+        Assert.Greater(sidor.Length, 2, "the report goes on to page 2")
+        CollectionAssert.AreEqual(rapport, sidor.SelectMany(Function(s) Rader(s)).Skip(forsta).ToList())
         frm.Close()
     End Sub
 
