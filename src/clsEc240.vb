@@ -124,12 +124,12 @@ Hopp:
                 End If
             Else
                 If bCont Then
-                    ' Y grows first in 0.05 steps. X is then reset from the ratio and raised one
-                    ' step. Math.Round has no digits here, so with LBKVOT = 1 and LY = 1.35 this
-                    ' gives LX = 1, then 1.05.
+                    ' Y grows first in 0.05 steps. X is then reset from the ratio, rounded to
+                    ' 0.01, and raised one step: with LBKVOT = 1 and LY = 1.35 this gives
+                    ' LX = 1.35, then 1.4.
                     If LYMAX - LY > dLYLX Then
                         LY = Math.Min(LY + dLYLX, LYMAX)
-                        LX = Math.Round(LBKVOT * LY)
+                        LX = Math.Round(LBKVOT * LY, 2)
                         LX = Math.Min(LX + dLYLX, LXMAX)
                     ElseIf LXMAX - LX > dLYLX Then
                         LX = Math.Min(LX + dLYLX, LXMAX)
@@ -279,6 +279,7 @@ Hopp:
             ArmNumber(0) = 0
             ArmNumber(1) = 0
             liLastMax = NLAST
+            Dim LXsparad As Single = LX, LYsparad As Single = LY
             i = 1
             Do While i <= liLastMax
                 basSynolorApp.Loads(i, LastTyp, PLx, MxSd, MySd, "LOAD")
@@ -294,6 +295,10 @@ Hopp:
                 ' recomputing them.
                 basSynolorApp.SigmaGround(i, SIGAKT, SIGTIL, STJFKT, QPL, LE, "SAVE")
                 i += 1
+                ' When a later case enlarged the plan, every case is taken again on the final plan.
+                If i > liLastMax And (LX <> LXsparad Or LY <> LYsparad) Then
+                    LXsparad = LX : LYsparad = LY : i = 1
+                End If
             Loop
 
             i = 1
@@ -306,6 +311,7 @@ Hopp:
                     basSynolorApp.SigmaGround(i, SIGAKT, SIGTIL, STJFKT, QPL, LE, "LOAD")
                     For Each k As Integer In eKontrollRiktning
                         With DimConcreteULS
+                            .AsBottom = If(k = 0, Asx, Asy)
                             If k = 0 Then
                                 CalcMEdVEd(k, Ymark, QPL, PLx, MxSd, MySd, LY, LX, hslab, H2, H3, BX, BY, Asx.d, LE, qNetto, VEd, MEd)
                                 bbreakLoop = Not .CalcAsSlab(MEd, 1, Asx)
@@ -387,6 +393,7 @@ Hopp:
                             CalcMEdVEd(k, Ymark, QPL, PLx, MxSd, MySd, LY, LX, hslab, H2, H3, BX, BY, Asy.d, LE, qNetto, VEd, MEd)
                         End If
                         With DimConcreteSLS
+                            .AsBottom = If(k = 0, Asx, Asy)
                             .CrackWidth(0, MEd, hslab, -hslab / 2)
                             ' Results are keyed by direction only, so UT404 reads the last
                             ' serviceability case written.
@@ -433,7 +440,7 @@ Hopp:
             Else
                 ' Otherwise only a block of width LA at the outer edge carries pressure.
                 VEd = qnetto * LA
-                MEd = qnetto * LA * (LX / 2 - BX / 2 - LA / 2) / 2.0
+                MEd = qnetto * LA * (LX / 2 - BX / 2 - LA / 2)
             End If
         Else
             ' The y direction always uses the full uniform net pressure, with no eccentricity.

@@ -43,10 +43,10 @@ Public Class EngineTests
         CollectionAssert.Contains(rader, " 0.40    1.10    0.80    2.00    2.00    0.30    0.30")
         CollectionAssert.Contains(rader, "x-led        332      738      272       572       442")
         CollectionAssert.Contains(rader, "y-led        332      738      272       572       442")
-        ' SLS 800 kN was checked while the plan was 1.55 x 2 (it grows with the loads in turn):
-        ' PTOT = 0.8 + 3.1*0.4*0.024 + 0.002376 + 3.01*0.4*0.018 = 0.853808, MEd = (PTOT/4 - 0.0168)*0.85^2/2
-        ' = 0.07104 < Mcr 0.0927, uncracked: sigma,s = 18.27*0.07104*(0.332 - 0.2)/0.005333 = 32.1 MPa.
-        CollectionAssert.Contains(rader, "x-led            71.0     92.7  0.40     0     32.1    0.00")
+        ' SLS 800 kN on the final plan 2 x 2, which the ULS case grew after the SLS case was taken:
+        ' PTOT = 0.8 + 4*0.4*0.024 + 0.002376 + 3.91*0.4*0.018 = 0.868928, MEd = (PTOT/4 - 0.0168)*0.85^2/2
+        ' = 0.07241 < Mcr 0.0927, uncracked: sigma,s = 18.27*0.07241*(0.332 - 0.2)/0.005333 = 32.7 MPa.
+        CollectionAssert.Contains(rader, "x-led            72.4     92.7  0.40     0     32.7    0.00")
         CollectionAssert.Contains(rader, "OBS ! Dimensionernade grundtrycksvärde överskrids")
     End Sub
 
@@ -80,6 +80,30 @@ Public Class EngineTests
             .Krafter.Antal = 0
             Assert.AreEqual(New String() {"Det saknas snittkrafter"}, Meddelanden(Sub() ok = .calc()))
             Assert.IsFalse(ok)
+        End With
+    End Sub
+
+    <Test>
+    Public Sub Calc_EachDirectionWithItsOwnBarsAndTheEccentricMomentAtTheFace()
+        Starta()
+        With synolorApp.Construction
+            ' Analysis of 2 x 3 at h 0.5, d 0.432: x needs only As,min = 0.26*2.8965/500*0.432 = 651 mm2/m
+            ' and stays uncracked under SLS, MEd = (1.15629/6 - 0.0174)*0.85^2/2 = 63.3 kNm/m,
+            ' sigma,s = 18.27*0.063333*(0.432 - 0.25)/0.0104167 = 20.2 MPa; y is raised for its cracks.
+            .Plint.Analys.Value = True
+            .Plint.Ly.num = 3 : .Plint.Hplatta.num = 0.5
+            Assert.IsTrue(.calc())
+            Dim rader = Rapport()
+            CollectionAssert.Contains(rader, "x-led        432      651      309       572       850")
+            CollectionAssert.Contains(rader, "x-led            63.3    132.8  0.40     0     20.2    0.00")
+            CollectionAssert.Contains(rader, "y-led        432     1325      152       572       719")
+
+            ' e = 0.6 leaves a block LA = 2 - 2*0.6 = 0.8 at the edge, short of the cantilever 0.85:
+            ' qnetto = 1/(0.8*2) - 0.0168 = 0.6082, MEd = qnetto*0.8*(0.85 - 0.8/2) = 0.21895 MNm/m.
+            Dim LE As Single = 2, qnetto, VEd, MEd As Single
+            .CalcMEdVEd(0, 0.018, 1, 1, 0.6, 0, 2, 2, 0.4, 1.1, 0.8, 0.3, 0.3, 0.332, LE, qnetto, VEd, MEd)
+            Assert.AreEqual(0.6082, qnetto, 0.0001)
+            Assert.AreEqual(0.21895, MEd, 0.0001)
         End With
     End Sub
 
@@ -214,8 +238,8 @@ Public Class EngineTests
             Assert.AreEqual(clsEc240.enumEc240StatusCode.ok, .DIMSUL(True, False, False, 0.018, 0.3, 0, 0, 1.0, 1, 3, 3, 0.3, 0.3, 0.4, 1.1, 0.8,
                                                                LY, LX, PTOT, LE, SIGAKT, SIGTIL, STJFKT))
             Assert.LessOrEqual(SIGAKT, 0.3!)
-            Assert.AreEqual(Math.Round(LY) + 0.05, LX, 0.0001)
-            Assert.Greater(PTOT / ((LY - 0.05) * (Math.Round(LY - 0.05) + 0.05)), 0.3, "one step less would not hold")
+            Assert.AreEqual(LY + 0.05, LX, 0.0001)
+            Assert.Greater(PTOT / ((LY - 0.05) * LY), 0.3, "one step less would not hold")
         End With
     End Sub
 

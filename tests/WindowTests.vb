@@ -37,7 +37,8 @@ Public Class WindowTests
         Assert.AreEqual(2, synolorApp.Construction.Krafter.Antal)
         Assert.AreEqual(6, antal)
         Assert.AreEqual("Grundplatta under pelare variant platta......................", rapport(0))
-        CollectionAssert.Contains(rapport, "x-led        332     1036      194       572       442")
+        CollectionAssert.Contains(rapport, " 1 Bruksgräns  1050.0     0.0     0.0  0.280  0.300 0.00   ")
+        CollectionAssert.Contains(rapport, "x-led        332     1046      192       572       442")
     End Sub
 
     <Test>
