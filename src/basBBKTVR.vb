@@ -121,7 +121,7 @@ Dim i2 As Integer
 If (com_DZ < 0.00001) Then
     i2 = 1
 Else
-    i2 = CInt(Z / com_DZ)
+    i2 = Int(Z / com_DZ) + 1
 End If
 If (i2 <= 0) Then
     BBZ = com_BZ(1)
