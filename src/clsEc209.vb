@@ -99,7 +99,8 @@ Public Class clsEc209
         Dim cmLayer_2 As New List(Of Single)
         Dim i As Integer
         cmLayer_2.Add(PelarTopp.d2.num)
-        For i = 1 To 10
+        ' One layer for each of up to 99 bars, so CalcD never runs out of layers.
+        For i = 1 To 98
             cmLayer_2.Add(cmLayer_2(i - 1) + AsTop.cm.vertical + AsTop.fi)
         Next i
 

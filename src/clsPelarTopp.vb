@@ -76,8 +76,7 @@ Public Class clsPelarTopp
         d2.FormatTal = "####"
         d2.num = 0.13
 
-        ' MaxSt must be at least 1 for CalcD's loop to end. calc provides 11 A2 layers, so values
-        ' below 9 can run out of layers at high bar counts.
+        ' MaxSt must be at least 1 for CalcD's loop to end.
         MaxSt.MaxTal = 0
         MaxSt.MaxTal = 90
         MaxSt.num = 4
