@@ -154,9 +154,9 @@ Public Class clsEc212
         synolorApp.Construction.Skiva.SvdV.num = 0                   'kN
         synolorApp.Construction.Skiva.SvdH.num = 1050                  'kN
         synolorApp.Construction.Skiva.PlattaTypUkV.Value = "D"
-        synolorApp.Construction.Skiva.PlattaTypUkV.Value = "D"
+        synolorApp.Construction.Skiva.PlattaTypUkH.Value = "D"
         synolorApp.Construction.Skiva.ArmTypV.Value = False
-        synolorApp.Construction.Skiva.ArmTypV.Value = False
+        synolorApp.Construction.Skiva.ArmTypH.Value = False
         synolorApp.Construction.Skiva.RandVillkorV.Index = 2
         synolorApp.Construction.Skiva.RandvillkorH.Index = 0
 
