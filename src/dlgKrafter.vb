@@ -8,7 +8,9 @@ Public Class dlgKrafter
     Private m_Status As enumDialogStatus
     Dim bChanged As Boolean
 
-    Property Force As clsForce
+    ' A force of its own while the list is empty, so the type box, the value boxes and the
+    ' placement buttons have one to act on until Ny adds one.
+    Property Force As New clsForce
 
     ''' <summary>
     ''' Runs after Load, so cmbTyp already holds the type names when skriv sets its text.
@@ -59,7 +61,7 @@ Public Class dlgKrafter
         edtStart.Text = Force.Start.Validate(edtStart.Text, e.Cancel)
     End Sub
 
-    Private Sub edtUtbredning_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub edtUtbredning_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles edtUtbredning.Validating
         edtUtbredning.Text = Force.Utbredning.Validate(edtUtbredning.Text, e.Cancel)
     End Sub
 
