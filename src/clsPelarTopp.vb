@@ -32,7 +32,7 @@ Public Class clsPelarTopp
     ''' <summary>
     ''' Defaults, such as l 0.3 m (reported as 300 mm), VEd 1000 kN and HEd 150 kN.
     ''' </summary>
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Class_Initialize()
         typ.TillatnaTecken = "EDOU"
         typ.Value = "D"
 
@@ -97,7 +97,7 @@ Public Class clsPelarTopp
     ''' read.
     ''' </summary>
     Sub New()
-        Class_Initialize_Renamed()
+        Class_Initialize()
     End Sub
 
 #End Region

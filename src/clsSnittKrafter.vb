@@ -24,13 +24,13 @@ Public Class clsSnittKrafter
     ''' </summary>
     Public en As New clsFlyttal(-9.9, 9.9, "#0", 0.0!)
 
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Class_Initialize()
         Modifierad()
 
     End Sub
 
     Public Sub New()
-        Class_Initialize_Renamed()
+        Class_Initialize()
     End Sub
     Public Function Modifierad() As Boolean
         ' Or evaluates all seven flags, without short-circuiting.

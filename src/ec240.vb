@@ -229,7 +229,7 @@ Public Class clsKrafter
     Private iLkbTyp As Short
     Private m_Antal As Short
 
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Class_Initialize()
         Smyd.MinTal = -99999.9
         Smyd.MaxTal = 99999.9
         Smyd.FormatTal = "######0.0"
@@ -250,7 +250,7 @@ Public Class clsKrafter
     End Sub
     Public Sub New()
         MyBase.New()
-        Class_Initialize_Renamed()
+        Class_Initialize()
     End Sub
     Public Property Antal() As Short
         Get
@@ -348,7 +348,7 @@ Public Class clsPlint
     Public Analys As New clsCheckJN
     Private m_Antal As Short
 
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Class_Initialize()
 
         Hplatta.MinTal = 0.05
         Hplatta.MaxTal = 9.999
@@ -406,7 +406,7 @@ Public Class clsPlint
     Public Sub New()
         MyBase.New()
 
-        Call Class_Initialize_Renamed()
+        Call Class_Initialize()
 
     End Sub
 
