@@ -55,9 +55,6 @@ Public Class clsEc240
     End Enum
     Private Const YBTG As Single = 0.024
 
-    ''' <summary>
-    ''' calc maps these codes by their integer values 0 to 4.
-    ''' </summary>
     Public Enum enumEc240StatusCode
         ok
         ostabil
@@ -311,8 +308,8 @@ Hopp:
                     basSynolorApp.SigmaGround(i, SIGAKT, SIGTIL, STJFKT, QPL, LE, "LOAD")
                     For Each k As Integer In eKontrollRiktning
                         With DimConcreteULS
-                            .AsBottom = If(k = 0, Asx, Asy)
-                            If k = 0 Then
+                            .AsBottom = If(k = enumRiktning.xriktning, Asx, Asy)
+                            If k = enumRiktning.xriktning Then
                                 CalcMEdVEd(k, Ymark, QPL, PLx, MxSd, MySd, LY, LX, hslab, H2, H3, BX, BY, Asx.d, LE, qNetto, VEd, MEd)
                                 bbreakLoop = Not .CalcAsSlab(MEd, 1, Asx)
                                 ArmArea = Asx.Area
@@ -387,13 +384,13 @@ Hopp:
 
                 basSynolorApp.SigmaGround(i, SIGAKT, SIGTIL, STJFKT, QPL, LE, "LOAD")
                 For Each k As Integer In eKontrollRiktning
-                        If k = 0 Then
+                        If k = enumRiktning.xriktning Then
                             CalcMEdVEd(k, Ymark, QPL, PLx, MxSd, MySd, LY, LX, hslab, H2, H3, BX, BY, Asx.d, LE, qNetto, VEd, MEd)
                         Else
                             CalcMEdVEd(k, Ymark, QPL, PLx, MxSd, MySd, LY, LX, hslab, H2, H3, BX, BY, Asy.d, LE, qNetto, VEd, MEd)
                         End If
                         With DimConcreteSLS
-                            .AsBottom = If(k = 0, Asx, Asy)
+                            .AsBottom = If(k = enumRiktning.xriktning, Asx, Asy)
                             .CrackWidth(0, MEd, hslab, -hslab / 2)
                             ' Results are keyed by direction only, so UT404 reads the last
                             ' serviceability case written.
@@ -429,7 +426,7 @@ Hopp:
         ' Net upward pressure after removing slab and soil weight per unit area; the pedestal
         ' weight is not subtracted.
         qnetto = PTOT / (LA * LY) - qegentyngd(YMARK, H1, H2, H3)
-        If eRiktning = 0 Then
+        If eRiktning = enumRiktning.xriktning Then
             ' If the effective width reaches past the pedestal face, the whole cantilever carries
             ' qnetto. Shear is taken at d from the face and moment at the face. Example: LX = 3,
             ' BX = 0.5, e = 0.25 gives LA = 2.5, which is more than 1.25, so the cantilever is
@@ -452,7 +449,7 @@ Hopp:
 
 #Region " Punching "
     Function Punching(ByVal fVEd As Single, ByVal MEdx As Single, ByVal MEdy As Single, ByVal q As Single, ByVal bx As Single, by As Single, ByRef asx As clsRebar, ByRef asy As clsRebar,
-                      ByRef raax As Single, ByRef raay As Single)
+                      ByRef raax As Single, ByRef raay As Single) As Boolean
         Dim DVbn As Single = 90
         Dim MiljoKod As String = "R"
         Dim PlattStolp As String = "I"
@@ -501,7 +498,7 @@ Hopp:
 #End Region
 
 #Region "Hjälprutiner"
-    Public Function MAXI(ByRef LASTNR As Integer, ByRef TAL1 As Single, ByRef TAL2 As Single, ByRef IMAXI As Integer)
+    Public Function MAXI(ByRef LASTNR As Integer, ByRef TAL1 As Single, ByRef TAL2 As Single, ByRef IMAXI As Integer) As Single
 
         ' Ties keep the earlier load case in IMAXI; only a strictly larger TAL2 replaces it.
         If TAL1 < TAL2 Then
@@ -646,13 +643,13 @@ Hopp:
         
         If lNlast > 0 Then
             Dim retQ As enumEc240StatusCode = BERBBK40(fYmark, fd, bSkiva, bAnalysGeom, lNlast, NRIKT, fH1, fH2, fH3, fbx, fby, fLxLyKvot, fLymax, fLxmax, LY, LX)
-            ' Codes 3 and 4 show no message, and calc returns False.
+            ' tvarkraft and grundtrycketoverskrids show no message, and calc returns False.
             Select Case retQ
-                Case 0
+                Case enumEc240StatusCode.ok
                     calc = True
-                Case 1
+                Case enumEc240StatusCode.ostabil
                     MsgBox("Plattan lyfter öka dimensionerna", vbInformation)
-                Case 2
+                Case enumEc240StatusCode.geometrifel
                     MsgBox("Sulan är för tunn öka tjockleken", vbInformation)
             End Select
         Else
@@ -825,7 +822,6 @@ Hopp:
         Dim SIGUK As Single
         Dim teckn(7) As String
         Dim txt(1) As String
-        Dim samx As String
 
         '                 12345678901 123456789012345 123456789012345 123456 
         teckn(0) = "Geometri mått i ( m )........................................@"
@@ -841,11 +837,9 @@ Hopp:
         txt(0) = "x-led"
         txt(1) = "y-led"
 
-        samx = "LOAD"
-
         ' With "LOAD" the slots for ArmNumber and Arminskar receive the required and available
         ' anchorage lengths, in the order BERBBK40 saved them.
-        basSynolorApp.ResultFile(li, ArmNumber(0), Arminskar(0), ArmNumber(1), Arminskar(1), samx)
+        basSynolorApp.ResultFile(li, ArmNumber(0), Arminskar(0), ArmNumber(1), Arminskar(1), "LOAD")
 
 
         basSynolorApp.synolorApp.Doc.BeginTable(5)
@@ -878,8 +872,7 @@ Hopp:
         basSynolorApp.synolorApp.Doc.AddText(teckn(7))
 
         For i As Integer = 0 To NRIKT - 1
-            samx = "LOAD"
-            basSynolorApp.CrackResult(i, MsrdUk(i), Mdcrack, ktUk, srm, SIGUK, WKUK, samx)
+            basSynolorApp.CrackResult(i, MsrdUk(i), Mdcrack, ktUk, srm, SIGUK, WKUK, "LOAD")
 
             basSynolorApp.synolorApp.Doc.AddWrite(New String() {"A", "T15", "F7.1", "T24", "F7.1", "T33", "F4.2", "T39", "I4", "T46",
                                                         "F6.1", "T55", "F5.2"},
