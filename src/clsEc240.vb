@@ -27,8 +27,8 @@ Public Class clsEc240
     Private fd As Single
     Private bSkiva As Boolean
     Private bAnalysGeom As Boolean
-    Private lNlast As Single
-    Private NRIKT As Single
+    Private lNlast As Integer
+    Private NRIKT As Integer
     Private fH1 As Single
     Private fH2 As Single
     Private fH3 As Single
