@@ -148,7 +148,6 @@ Public Class clsGraphics
         For i = 0 To 7
             fpgeom(1, i) = Ho - fpgeom(1, i)
         Next i
-        draw = Nothing
         draw = New clsDrawObject
         draw.xstartpaper = CInt(xwindow / 2)
         draw.zstartpaper = CInt(zwindow * 0.2)
@@ -157,7 +156,6 @@ Public Class clsGraphics
         draw.FillColour = enumFarg.eGrey
         drawObjects.Add(draw)
 
-        draw = Nothing
         draw = New clsDrawObject
         draw.xstartpaper = CInt(xwindow / 2)
         draw.zstartpaper = CInt(zwindow * 0.2)
@@ -172,7 +170,6 @@ Public Class clsGraphics
         draw.FillColour = enumFarg.eGrey
         drawObjects.Add(draw)
 
-        draw = Nothing
         draw = New clsDrawObject
         draw.xstartpaper = CInt(xwindow / 2)
         ' Offset 0.06 of the window height for the column width line. The slab length line below
@@ -184,7 +181,6 @@ Public Class clsGraphics
         draw.FillColour = enumFarg.eGrey
         drawObjects.Add(draw)
 
-        draw = Nothing
         draw = New clsDrawObject
         draw.xstartpaper = CInt(xwindow / 2)
         draw.zstartpaper = CInt(zwindow * 0.2 + zwindow * 0.12)
@@ -194,7 +190,6 @@ Public Class clsGraphics
         draw.FillColour = enumFarg.eGrey
         drawObjects.Add(draw)
 
-        draw = Nothing
         draw = New clsDrawObject
         draw.xstartpaper = CInt(xwindow * 0.08)
         draw.zstartpaper = CInt(zwindow * 0.2)
@@ -205,7 +200,6 @@ Public Class clsGraphics
         draw.FillColour = enumFarg.eGrey
         drawObjects.Add(draw)
 
-        draw = Nothing
         draw = New clsDrawObject
         draw.xstartpaper = CInt(xwindow * 0.05)
         draw.zstartpaper = CInt(zwindow * 0.2)
