@@ -33,7 +33,7 @@ Public Class dlgSnittkrafter
             ReDim sz(synolorApp.Construction.Krafter.LastkombStadie.Antal - 1)
 
             For lToppRad = 0 To synolorApp.Construction.Krafter.LastkombStadie.Antal - 1
-                sz(CInt(lToppRad)) = synolorApp.Construction.Krafter.LastkombStadie(lToppRad)
+                sz(lToppRad) = synolorApp.Construction.Krafter.LastkombStadie(lToppRad)
             Next
             stadieComboBoxes.Items.AddRange(sz)
             .Columns.Add(stadieComboBoxes)
@@ -75,7 +75,7 @@ Public Class dlgSnittkrafter
 
     Private Sub dlgSnittkrafter_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         synolorApp.frm.SetOkAndBackaButton(OKButton, btnBacka, Nothing)
-        Call SetDataTGridEditEdit()
+        Call SetDataToGridEdit()
         ' eBreak stays the status unless Next or Previous is clicked.
         m_Status = enumDialogStatus.eBreak
     End Sub
@@ -101,7 +101,7 @@ Public Class dlgSnittkrafter
         End Set
     End Property
 
-    Private Sub SetDataTGridEditEdit()
+    Private Sub SetDataToGridEdit()
         Dim lRow As Short
         Dim lCol As Short
         With Me.GridEdit
