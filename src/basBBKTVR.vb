@@ -19,7 +19,6 @@ Public Sub GENTVR(ByRef TVRTYP As Integer, ByRef MATT() As Single, ByRef NDZ As 
 Dim ZLOKAL  As Single
 Dim DBB() As Single
 Dim SHOG As Single
-Dim HELP As Single
 Dim NDMAX() As Integer
 Dim I As Integer
 
@@ -28,7 +27,7 @@ SHOG = 0.5
 NDMAX = New Integer() {100, 100, 100, 100, 100, 1000, 1000, 1000, 1000, 1000}
 ' Types 1-4 use at least 100 strips, or one per millimetre of height if more; types 5-9 always get
 ' 1000. E.g. h = 0.45 m gives 450 strips.
-NDZ = Math.Min(Math.Max(NDMAX(TVRTYP), MATT(1) / 0.001), 1000)
+NDZ = Math.Min(Math.Max(NDMAX(TVRTYP), MATT(1) / 0.001), MaxNdz)
 ' Zeroing unused dimensions collapses those flange and haunch zones in the width loop below.
 If TVRTYP = 1 Or TVRTYP = 7 Then
     For I = 3 To 8
