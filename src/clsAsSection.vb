@@ -67,14 +67,14 @@ Public Class clsAsSection
             ' Clearing first means a shorter stored list leaves zeros rather than counts from an
             ' earlier entry. Index 0 is copied as well.
             Array.Clear(BarsTop, 0, BarsTop.Count)
-            For Each Var_OK As Single In data.BarsTop
-                BarsTop(i) = Var_OK
+            For Each NoOfBars As Single In data.BarsTop
+                BarsTop(i) = NoOfBars
                 i += 1
             Next
             i = 0
             Array.Clear(BarsBottom, 0, BarsBottom.Count)
-            For Each Var_OK As Single In data.BarsBottom
-                BarsBottom(i) = Var_OK
+            For Each NoOfBars As Single In data.BarsBottom
+                BarsBottom(i) = NoOfBars
                 i += 1
             Next
 
