@@ -117,7 +117,6 @@ Public Class clsEc201
 
             ''ritning
 
-            DrawReinforcement.bars = Nothing
             DrawReinforcement.bars = New List(Of TypeBar)
 
             For Each lager As TypeBar In .AsTop.GetListOfBars(.Section)

@@ -83,7 +83,6 @@ Public Class clsEc220
 
             ''ritning
 
-            DrawReinforcement.bars = Nothing
             DrawReinforcement.bars = New List(Of TypeBar)
             For Each lager As TypeBar In .AsTop.GetListOfBars(.Section)
                 DrawReinforcement.bars.Add(lager)
